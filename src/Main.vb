@@ -115,14 +115,7 @@ Public Class Main
         dlg.Filter = "*.dat|*.dat"
         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim dpath As String = Application.StartupPath & "\"
-            ' Only hash.bin is checked; if it exists, none of the four bundled files are written
-            ' again.
-            If Not My.Computer.FileSystem.FileExists(dpath & "hash.bin") Then
-                My.Computer.FileSystem.WriteAllBytes(dpath & "hash.bin", My.Resources.Resources.hash, False)
-                My.Computer.FileSystem.WriteAllBytes(dpath & "dat2txt.exe", My.Resources.Resources.dat2txt, False)
-                My.Computer.FileSystem.WriteAllBytes(dpath & "txt2dat.exe", My.Resources.Resources.txt2dat, False)
-                My.Computer.FileSystem.WriteAllBytes(dpath & "transtool.exe", My.Resources.Resources.transtool, False)
-            End If
+            writeTools(dpath)
             ' The old tmp.txt is deleted first, so the existence check after the converter
             ' reflects only this run.
             If My.Computer.FileSystem.FileExists(dpath & "tmp.txt") Then
@@ -139,11 +132,23 @@ Public Class Main
         End If
     End Sub
 
+    Private Sub writeTools(ByVal dpath As String)
+        ' Only hash.bin is checked; if it exists, none of the four bundled files are written
+        ' again.
+        If Not My.Computer.FileSystem.FileExists(dpath & "hash.bin") Then
+            My.Computer.FileSystem.WriteAllBytes(dpath & "hash.bin", My.Resources.Resources.hash, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "dat2txt.exe", My.Resources.Resources.dat2txt, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "txt2dat.exe", My.Resources.Resources.txt2dat, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "transtool.exe", My.Resources.Resources.transtool, False)
+        End If
+    End Sub
+
     Private Sub 保存为DAT文件DToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 保存为DAT文件DToolStripMenuItem.Click
         Dim dlg As SaveFileDialog = New SaveFileDialog
         dlg.Filter = "*.dat|*.dat"
         Dim dpath As String = Application.StartupPath & "\"
         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            writeTools(dpath)
             My.Computer.FileSystem.WriteAllText(dpath & "tmp.txt", getBuffer, False, System.Text.Encoding.BigEndianUnicode)
             Dim dorcmd As String = """" & dpath & "txt2dat.exe"" """ & dpath & "tmp.txt"" """ & dlg.FileName & """"
             Dim rev As Integer = Shell(dorcmd, AppWinStyle.Hide, True)
@@ -153,6 +158,10 @@ Public Class Main
                 MsgBox("文件保存失败.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "失败")
             End If
         End If
+    End Sub
+
+    Private Sub 关闭CToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 关闭CToolStripMenuItem.Click
+        Me.Close()
     End Sub
 
     Private Sub 关于AToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 关于AToolStripMenuItem.Click
