@@ -150,9 +150,15 @@ Public Class Main
         If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
             writeTools(dpath)
             My.Computer.FileSystem.WriteAllText(dpath & "tmp.txt", getBuffer, False, System.Text.Encoding.BigEndianUnicode)
-            Dim dorcmd As String = """" & dpath & "txt2dat.exe"" """ & dpath & "tmp.txt"" """ & dlg.FileName & """"
+            ' The converter writes a fresh tmp.dat, so the check below reflects only this run and a
+            ' failed run leaves the chosen file as it was.
+            If My.Computer.FileSystem.FileExists(dpath & "tmp.dat") Then
+                Kill(dpath & "tmp.dat")
+            End If
+            Dim dorcmd As String = """" & dpath & "txt2dat.exe"" """ & dpath & "tmp.txt"" """ & dpath & "tmp.dat"""
             Dim rev As Integer = Shell(dorcmd, AppWinStyle.Hide, True)
-            If My.Computer.FileSystem.FileExists(dlg.FileName) Then
+            If My.Computer.FileSystem.FileExists(dpath & "tmp.dat") Then
+                My.Computer.FileSystem.CopyFile(dpath & "tmp.dat", dlg.FileName, True)
                 MsgBox("文件保存完毕.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "提示")
             Else
                 MsgBox("文件保存失败.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "失败")

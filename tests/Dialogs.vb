@@ -32,7 +32,9 @@ Friend Class Dialogs
         If parts.Length > 1 Then
             controls.First(Function(c) (TypeOf c Is TextBox OrElse c.GetType() Is GetType(ComboBox)) AndAlso c.Text = "").Text = parts(1)
         End If
-        CType(controls.First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = parts(0)), Button).PerformClick()
+        ' Clicked after this tick returns, so a dialog that the click opens (an overwrite prompt)
+        ' is answered by a later tick.
+        dlg.BeginInvoke(New MethodInvoker(AddressOf CType(controls.First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = parts(0)), Button).PerformClick))
     End Sub
 
     Private Shared Function All(parent As Control) As List(Of Control)

@@ -114,7 +114,13 @@ Public Class MainTests
     Public Sub SaveDat_WritesTheBundledToolsFirst()
         Dim seen = SaveDat()
         Assert.StartsWith("提示", seen(1))
-        Assert.True(File.Exists(Path.Combine(dir, "out.dat")))
+        Dim saved As Byte() = File.ReadAllBytes(Path.Combine(dir, "out.dat"))
+        ' A converter that writes nothing (dat2txt refuses the text) fails a save over that file.
+        File.Copy(Path.Combine(Application.StartupPath, "dat2txt.exe"), Path.Combine(Application.StartupPath, "txt2dat.exe"), True)
+        seen = Click(f.保存为DAT文件DToolStripMenuItem, "Save|" & Path.Combine(dir, "out.dat"), "OK", "OK")
+        File.Delete(Path.Combine(Application.StartupPath, "hash.bin"))
+        Assert.StartsWith("失败", seen.Last())
+        Assert.Equal(saved, File.ReadAllBytes(Path.Combine(dir, "out.dat")))
     End Sub
 
     <Fact>
