@@ -123,7 +123,7 @@ Public Class Main
             End If
             Dim dorcmd As String = """" & dpath & "dat2txt.exe"" """ & dlg.FileName & """ """ & dpath & "tmp.txt"""
             ' Wait is True, so the converter has exited before tmp.txt is checked.
-            Dim rev As Integer = Shell(dorcmd, AppWinStyle.Hide, True)
+            Shell(dorcmd, AppWinStyle.Hide, True)
             If My.Computer.FileSystem.FileExists(dpath & "tmp.txt") Then
                 loadText(dpath & "tmp.txt")
             Else
@@ -156,7 +156,7 @@ Public Class Main
                 Kill(dpath & "tmp.dat")
             End If
             Dim dorcmd As String = """" & dpath & "txt2dat.exe"" """ & dpath & "tmp.txt"" """ & dpath & "tmp.dat"""
-            Dim rev As Integer = Shell(dorcmd, AppWinStyle.Hide, True)
+            Shell(dorcmd, AppWinStyle.Hide, True)
             If My.Computer.FileSystem.FileExists(dpath & "tmp.dat") Then
                 My.Computer.FileSystem.CopyFile(dpath & "tmp.dat", dlg.FileName, True)
                 MsgBox("文件保存完毕.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "提示")
