@@ -136,10 +136,10 @@ Public Class Main
         ' Only hash.bin is checked; if it exists, none of the four bundled files are written
         ' again.
         If Not My.Computer.FileSystem.FileExists(dpath & "hash.bin") Then
-            My.Computer.FileSystem.WriteAllBytes(dpath & "hash.bin", My.Resources.Resources.hash, False)
-            My.Computer.FileSystem.WriteAllBytes(dpath & "dat2txt.exe", My.Resources.Resources.dat2txt, False)
-            My.Computer.FileSystem.WriteAllBytes(dpath & "txt2dat.exe", My.Resources.Resources.txt2dat, False)
-            My.Computer.FileSystem.WriteAllBytes(dpath & "transtool.exe", My.Resources.Resources.transtool, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "hash.bin", My.Resources.hash, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "dat2txt.exe", My.Resources.dat2txt, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "txt2dat.exe", My.Resources.txt2dat, False)
+            My.Computer.FileSystem.WriteAllBytes(dpath & "transtool.exe", My.Resources.transtool, False)
         End If
     End Sub
 
@@ -171,7 +171,7 @@ Public Class Main
     End Sub
 
     Private Sub 关于AToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 关于AToolStripMenuItem.Click
-        MsgBox(My.Resources.Resources.About)
+        MsgBox(My.Resources.About)
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
